@@ -1,0 +1,51 @@
+<TestFixture>
+Public Class Form1Tests
+
+	Private Shown As Date
+	Private Form As Form1
+	Private DG As DataGrid
+	Private DS As DataSet
+
+	<SetUp>
+	Public Sub Show_Form()
+		Shown = Now
+		Form = New Form1()
+		Form.Show()
+		DG = DirectCast(Form.Controls("DG"), DataGrid)
+		DS = DirectCast(DG.DataSource, DataSet)
+	End Sub
+
+	<TearDown>
+	Public Sub Close_Form()
+		Form.Close()
+	End Sub
+
+	<Test>
+	Public Sub Start_Fills_Both_Tables_In_Column_Order()
+		Dim Names() As String = {"Data Table One", "Data Table Two"}
+		Assert.AreEqual(2, DS.Tables.Count)
+		For T = 0 To 1
+			Dim DT = DS.Tables(Names(T))
+			Assert.AreEqual(3, DT.Rows.Count)
+			For R = 0 To 2
+				For C = 0 To 3
+					Assert.AreEqual("Col " & (C + 1), DT.Columns(C).ColumnName)
+					Assert.AreEqual("Data " & (T * 3 + R + 1) & "abcd"(C), DT.Rows(R)(C))
+				Next
+			Next
+		Next
+	End Sub
+
+	<Test>
+	Public Sub New_Rows_Take_The_Defaults_Set_When_The_Columns_Were_Built()
+		Dim DT = DS.Tables("Data Table One")
+		Dim First = DT.NewRow()
+		Dim Stamp = CStr(First("Col 4"))
+		Assert.That(CDate(Stamp), NUnit.Framework.Is.InRange(Shown.AddSeconds(-1), Now))
+		Threading.Thread.Sleep(1100)
+		For Each X In {First, DT.NewRow()}
+			Assert.AreEqual({"1", "New English Value", "", Stamp}, X.ItemArray)
+		Next
+	End Sub
+
+End Class
