@@ -1,11 +1,6 @@
 Partial Public Class Form1
 	Inherits System.Windows.Forms.Form
 
-	' NOTE: All of this data grid work was completed in .NET Beta 1. The only area that
-	' has work to be done at this time is the ability to display certain columns in the 
-	' grid as not being readable. I saw in the Grid Examples that sample code was provided 
-	' but it doesn't seem to want to work in the Beta 1 version.
-
 	Public Sub New()
 		MyBase.New()
 
@@ -37,6 +32,8 @@ Partial Public Class Form1
 		DS.Tables.Add(DT_1)
 		DS.Tables.Add(DT_2)
 		DG.DataSource = DS
+		' Bound straight to the table, so that the grid opens on it through TS.
+		DG.DataMember = DT_1.TableName
 
 	End Sub
 
@@ -73,6 +70,7 @@ Partial Public Class Form1
 		End With
 
 		With TS
+			.MappingName = DT_1.TableName
 			.GridColumnStyles.Clear()
 			.GridColumnStyles.AddRange(New DataGridColumnStyle() {CD_1, CD_2, CD_3, CD_4})
 		End With

@@ -48,4 +48,12 @@ Public Class Form1Tests
 		Next
 	End Sub
 
+	<Test>
+	Public Sub Grid_Shows_Data_Table_One_Through_Its_Table_Style()
+		Assert.AreEqual("Data 1a", DG(0, 0))
+		Assert.AreEqual(100, DG.GetCellBounds(0, 3).Width)
+		Dim Styles = DG.TableStyles("Data Table One").GridColumnStyles
+		Assert.AreEqual({True, False, False, True}, {Styles(0).ReadOnly, Styles(1).ReadOnly, Styles(2).ReadOnly, Styles(3).ReadOnly})
+	End Sub
+
 End Class
